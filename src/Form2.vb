@@ -117,7 +117,7 @@ Public Class Form2
             Exit Sub
         End If
         With DataGridView1
-            .DataSource = OperationGridHelper.GetOperationTable(a_Operations)
+            .DataSource = OperationGridHelper.ToDataTable(a_Operations)
             .AllowUserToResizeColumns = True                            '用户是否能改变列宽，是: True
             .AllowUserToResizeRows = False                               '用户是否能改变行高，否: False
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
@@ -133,7 +133,7 @@ Public Class Form2
                     .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 Next
             End If
-            ' These tooltip indexes follow the column order of GetOperationTable.
+            ' These tooltip indexes follow the column order of ToDataTable.
             If iColCount >= 17 Then
                 .Columns(11).ToolTipText = "NC文件是否已存在"
                 .Columns(12).ToolTipText = "刀路是否在Z0附近"
@@ -190,7 +190,7 @@ Public Class Form2
                 Mastercam.Operations.OperationsManager.SelectAllOperations()                     '选择所有的程序，刷新了所有的程序，这个过程基本上是不可见的。
                 Me.DataGridView1.DataSource = Nothing
                 ' The reload always lists all operations, even if a single group was shown before.
-                Me.DataGridView1.DataSource = OperationGridHelper.GetOperationTable(SearchManager.GetOperations())
+                Me.DataGridView1.DataSource = OperationGridHelper.ToDataTable(SearchManager.GetOperations())
             End If
             Me.Show()
             ' Reselects by position, using the same row and column index that was clicked.
