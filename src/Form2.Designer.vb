@@ -75,6 +75,7 @@ Partial Class Form2
         '
         Me.TreeView1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.TreeView1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TreeView1.ImageList = Me.ImageList1
         Me.TreeView1.Location = New System.Drawing.Point(0, 0)
         Me.TreeView1.Name = "TreeView1"
         Me.TreeView1.Size = New System.Drawing.Size(180, 561)

@@ -52,7 +52,6 @@ Public Class Form2
         ' copied.
         For iGroupnum = 0 To a_Groups.Length - 1      '求组数，将空的去处
             If a_TreeTuple(iGroupnum, 0) Is Nothing Then
-                iGroupnum = iGroupnum - 1
                 Exit For
             End If
         Next
