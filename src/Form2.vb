@@ -47,21 +47,22 @@ Public Class Form2
                 End If
             End With
         Next
-        ' Finds the first row left unfilled, and only rows before it are copied below. If every
-        ' row is filled, the loop ends with iGroupnum equal to the group count, so all rows are
-        ' copied.
-        For iGroupnum = 0 To a_Groups.Length - 1      '求组数，将空的去处
-            If a_TreeTuple(iGroupnum, 0) Is Nothing Then
-                Exit For
+        ' Counts the filled rows, and copies them in order below, leaving the unfilled ones out.
+        For i = 0 To a_Groups.Length - 1      '求组数，将空的去处
+            If a_TreeTuple(i, 0) IsNot Nothing Then
+                iGroupnum += 1
             End If
         Next
         ReDim a_TreeData(iGroupnum - 1, 4)
-        For i = 0 To iGroupnum - 1
-            a_TreeData(i, 0) = a_TreeTuple(i, 0)
-            a_TreeData(i, 1) = a_TreeTuple(i, 1)
-            a_TreeData(i, 2) = a_TreeTuple(i, 2)
-            a_TreeData(i, 3) = a_TreeTuple(i, 3)
-            a_TreeData(i, 4) = a_TreeTuple(i, 4)
+        iGroupnum = 0
+        For i = 0 To a_Groups.Length - 1
+            If a_TreeTuple(i, 0) Is Nothing Then Continue For
+            a_TreeData(iGroupnum, 0) = a_TreeTuple(i, 0)
+            a_TreeData(iGroupnum, 1) = a_TreeTuple(i, 1)
+            a_TreeData(iGroupnum, 2) = a_TreeTuple(i, 2)
+            a_TreeData(iGroupnum, 3) = a_TreeTuple(i, 3)
+            a_TreeData(iGroupnum, 4) = a_TreeTuple(i, 4)
+            iGroupnum += 1
         Next
         Erase a_Groups
         Erase a_TreeTuple

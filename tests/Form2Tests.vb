@@ -10,8 +10,8 @@ Public Class Form2Tests
             Assert.Equal("Toolpath Group-1a", roots(0).Nodes.Cast(Of TreeNode)().Single().Nodes.Cast(Of TreeNode)().Single().Text)
             Assert.Equal("Toolpath Group-2", roots(1).Nodes.Cast(Of TreeNode)().Single().Text)
             Assert.Same(form.ImageList1, form.TreeView1.ImageList)
-            ' Every row before the first group that is neither a machine group nor inside one is shown.
-            OpenPart("<part><group ID=""1"" Name=""M""><group ID=""2"" Name=""T"" /></group><group ID=""3"" Name=""Loose"" Machine=""False"" /></part>")
+            ' A group that is neither a machine group nor inside one is left out, and the groups after it are shown.
+            OpenPart("<part><group ID=""3"" Name=""Loose"" Machine=""False"" /><group ID=""1"" Name=""M""><group ID=""2"" Name=""T"" /></group></part>")
             Invoke(form, "TreeviewInit")
             Assert.Equal("T", roots.Cast(Of TreeNode)().Single().Nodes.Cast(Of TreeNode)().Single().Text)
         End Using
