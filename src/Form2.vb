@@ -25,7 +25,7 @@ Public Class Form2
         TreeView1.Nodes.Clear()
         OperationsManager.ClearBufferedOps()
         Dim a_Groups() As Mastercam.Support.Group = SearchManager.GetGroups()
-        ' Columns are: 0 sequence number (1-based), 1 ID, 2 name, 3 parent name, 4 kind tag.
+        ' Columns are: 0 sequence number (1-based), 1 ID, 2 name, 3 parent ID, 4 kind tag.
         ' Groups that are neither machine groups nor have a parent leave their row as Nothing.
         Dim a_TreeTuple(a_Groups.Length - 1, 4) As String
         Dim a_TreeData(,) As String
@@ -42,7 +42,7 @@ Public Class Form2
                     a_TreeTuple(i, 0) = i + 1             '组序列号
                     a_TreeTuple(i, 1) = .ID               '组编号
                     a_TreeTuple(i, 2) = .Name             '组名字
-                    a_TreeTuple(i, 3) = .GetParentGroup.Name '父组
+                    a_TreeTuple(i, 3) = .GetParentGroup.ID   '父组
                     a_TreeTuple(i, 4) = "G5"
                 End If
             End With
@@ -77,16 +77,15 @@ Public Class Form2
                 ' The node key is the sequence number and the text is the group name. Image 0 is
                 ' folder.png, and child nodes use image 1.
                 a_Nodes(i) = TreeView1.Nodes.Add(a_TreeData(i, 0), a_TreeData(i, 2), 0) '对于第一层不需要找父组就可以加进去
-                ' Nodes are keyed by group name, so two root or child groups with the same name
-                ' make Hashtable.Add throw.
-                dictGetNodeIndex.Add(a_TreeData(i, 2), i)  '以组名为键值，方便查找组节点
+                ' Nodes are keyed by group ID, so groups that share a name stay apart.
+                dictGetNodeIndex.Add(a_TreeData(i, 1), i)  '以组编号为键值，方便查找组节点
             Else
                 sTemp2 = a_TreeData(i, 3)
-                ' A child is attached only if its parent name was added earlier in the array. A
+                ' A child is attached only if its parent ID was added earlier in the array. A
                 ' parent that comes later, or is missing, leads to the message instead.
                 If dictGetNodeIndex.ContainsKey(sTemp2) Then
                     a_Nodes(i) = DirectCast(a_Nodes(dictGetNodeIndex.Item(sTemp2)), TreeNode).Nodes.Add(a_TreeData(i, 0), a_TreeData(i, 2), 1) '对于第二层需要先工里面找到添加到父组中，不是自己真实的TreeView1.Nodes.Add()
-                    dictGetNodeIndex.Add(a_TreeData(i, 2), i) '添加到字典里面，方便后面的查找                
+                    dictGetNodeIndex.Add(a_TreeData(i, 1), i) '添加到字典里面，方便后面的查找                
                 Else
                     MsgBox("程序检测到你已经删除了一个组：" & sTemp, MsgBoxStyle.Exclamation, "错误！")
                 End If
@@ -146,19 +145,13 @@ Public Class Form2
     '代码for事件的节点处理
     Private Sub TreeView1_NodeMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseDoubleClick
         Dim iGroupNum As Integer
-        Dim sGroupSelect As String = TreeView1.SelectedNode.Text
-        Dim a_Groups() As Mastercam.Support.Group = SearchManager.GetGroups()
-        If GroupManager.FindGroupByName(sGroupSelect).IsMachineGroup Then
+        ' The node's key is its group's sequence number in GetGroups, so groups that share a name
+        ' stay apart.
+        Dim oGroup As Mastercam.Support.Group = SearchManager.GetGroups()(CInt(TreeView1.SelectedNode.Name) - 1)
+        If oGroup.IsMachineGroup Then
             iGroupNum = -1
         Else
-            ' If no non-machine group matches the name, iGroupNum stays 0, which DatagridInit
-            ' treats like -1 and shows all operations.
-            For Each g In a_Groups
-                If String.Compare(g.Name, sGroupSelect) = 0 And g.IsMachineGroup = False Then
-                    iGroupNum = g.ID
-                    Exit For
-                End If
-            Next
+            iGroupNum = oGroup.ID
         End If
         DataGridView1.DataSource = Nothing
         DatagridInit(iGroupNum)

@@ -8,7 +8,8 @@ Public Class Form2Tests
             Dim roots = form.TreeView1.Nodes
             Assert.Equal({"Machine Group-1", "Machine Group-2"}, roots.Cast(Of TreeNode)().Select(Function(n) n.Text))
             Assert.Equal("Toolpath Group-1a", roots(0).Nodes.Cast(Of TreeNode)().Single().Nodes.Cast(Of TreeNode)().Single().Text)
-            Assert.Equal("Toolpath Group-2", roots(1).Nodes.Cast(Of TreeNode)().Single().Text)
+            ' Both machine groups hold a group named Toolpath Group-1.
+            Assert.Equal("Toolpath Group-1", roots(1).Nodes.Cast(Of TreeNode)().Single().Text)
             Assert.Same(form.ImageList1, form.TreeView1.ImageList)
             ' A group that is neither a machine group nor inside one is left out, and the groups after it are shown.
             OpenPart("<part><group ID=""3"" Name=""Loose"" Machine=""False"" /><group ID=""1"" Name=""M""><group ID=""2"" Name=""T"" /></group></part>")

@@ -110,12 +110,6 @@ Namespace Mastercam.Support
             Return Groups.ToArray()
         End Function
     End Class
-
-    Public NotInheritable Class GroupManager
-        Public Shared Function FindGroupByName(ByVal name As String) As Group
-            Return Groups.Find(Function(g) g.Name = name)
-        End Function
-    End Class
 End Namespace
 
 Namespace Mastercam.Operations
