@@ -18,6 +18,7 @@ Public Class Form1
             ops = SearchManager.GetOperations(True)
             If ops Is Nothing OrElse ops.Length = 0 Then
                 DialogManager.Error("警告", "没有发现tool path可编辑.")
+                Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                 Exit Sub
             End If
         Catch ex As Exception

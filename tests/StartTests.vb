@@ -26,21 +26,12 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub Run_ShowsTheErrorAndAnEmptyGridWhenNoOperationIsSelected()
+    Public Sub Run_ShowsTheErrorWhenNoOperationIsSelected()
         OpenPart("<part><group ID=""1"" Name=""Machine Group-1""><operation ID=""5"" Name=""Face"" /></group></part>")
-        IO.File.Delete("Book1.txt")
         Answer(Sub() Call New OpView20.Main().Run(0),
                Sub(box)
                    Assert.Equal("警告", box.Text)
                    box.Close()
-               End Sub,
-               Sub(form)
-                   Dim form1 = Assert.IsType(Of Form1)(form)
-                   Assert.Equal(0, form1.DataGridView1.Rows.Count)
-                   ' Export writes nothing from an empty grid.
-                   form1.导出ExcelToolStripMenuItem.PerformClick()
-                   Assert.False(IO.File.Exists("Book1.txt"))
-                   Press(form, Keys.Enter)
                End Sub)
     End Sub
 
@@ -52,6 +43,10 @@ Public Class StartTests
                    Dim form2 = Assert.IsType(Of Form2)(form)
                    Assert.Equal(0, form2.TreeView1.Nodes.Count)
                    Assert.Equal(0, form2.DataGridView1.Rows.Count)
+                   ' Export writes nothing from an empty grid.
+                   IO.File.Delete("Book1.txt")
+                   form2.导出ExcelToolStripMenuItem.PerformClick()
+                   Assert.False(IO.File.Exists("Book1.txt"))
                    Press(form, Keys.Enter)
                End Sub)
     End Sub
