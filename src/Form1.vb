@@ -87,9 +87,12 @@ Public Class Form1
 
             mops.Regenerate()
             OperationsManager.SelectOperations(ops)
-            ' Clearing the source first makes the grid rebuild its columns from the new table.
-            DataGridView1.DataSource = Nothing
-            DataGridView1.DataSource = OperationGridHelper.ToDataTable(SearchManager.GetOperations(True))
+            ' Any cell edit ends first; the rows are then reloaded into the bound table, so the columns
+            ' keep their alignment and tooltips.
+            DataGridView1.EndEdit()
+            Dim table As DataTable = DataGridView1.DataSource
+            table.Clear()
+            table.Merge(OperationGridHelper.ToDataTable(SearchManager.GetOperations(True)))
         End If
         Me.Show()
         DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected = True

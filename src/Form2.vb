@@ -6,6 +6,8 @@ Imports Mastercam.Operations
 Imports Excel = Microsoft.Office.Interop.Excel
 
 Public Class Form2
+    ' The group whose operations the grid shows, as DatagridInit takes it.
+    Private iShownGroupNum As Integer = -1
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' After the cutoff, Load returns before the tree and grid are filled, so the window opens
@@ -97,6 +99,7 @@ Public Class Form2
     '初始化的时候是所有操作，选择一个组的时候是所选组的操作
     Private Sub DatagridInit(ByVal iGroupNum As Integer)
         Dim a_Operations() As Mastercam.Database.Operation
+        iShownGroupNum = iGroupNum
         ' -1 is passed at load and for machine groups, and any value up to 0 loads every
         ' operation.
         If iGroupNum <= 0 Then
@@ -182,8 +185,8 @@ Public Class Form2
                 operation.Regenerate()                                                           ' 运行程序
                 Mastercam.Operations.OperationsManager.SelectAllOperations()                     '选择所有的程序，刷新了所有的程序，这个过程基本上是不可见的。
                 Me.DataGridView1.DataSource = Nothing
-                ' The reload always lists all operations, even if a single group was shown before.
-                Me.DataGridView1.DataSource = OperationGridHelper.ToDataTable(SearchManager.GetOperations())
+                ' Reloads the operations that were shown, with the grid's alignment and tooltips.
+                DatagridInit(iShownGroupNum)
             End If
             Me.Show()
             ' Reselects by position, using the same row and column index that was clicked.
