@@ -79,7 +79,7 @@ Public Class Form2
                 ' The node key is the sequence number and the text is the group name. Image 0 is
                 ' folder.png, and child nodes use image 1.
                 a_Nodes(i) = TreeView1.Nodes.Add(a_TreeData(i, 0), a_TreeData(i, 2), 0) '对于第一层不需要找父组就可以加进去
-                ' Nodes are keyed by group ID, so groups that share a name stay apart.
+                ' The dictionary is keyed by group ID, so groups that share a name stay apart.
                 dictGetNodeIndex.Add(a_TreeData(i, 1), i)  '以组编号为键值，方便查找组节点
             Else
                 sTemp2 = a_TreeData(i, 3)
