@@ -10,7 +10,7 @@ Public Class Main
     ''' Always returns NoErrors, whether the dialog opened, was cancelled or was confirmed.
     ''' </summary>
     Public Overrides Function Run(ByVal param As Integer) As MCamReturn
-        Call RunMI()
+        Call ShowOperationGrid()
         Return MCamReturn.NoErrors
     End Function
     Public Overrides Function Init(ByVal param As Integer) As MCamReturn
@@ -26,10 +26,10 @@ Public Class Main
     ''' Second entry point. It opens Form2 under the same empty-list check that Run uses for Form1.
     ''' </summary>
     Public Function OPviewGroup(ByVal param As Integer) As MCamReturn
-        Call RunWAV()
+        Call ShowOperationViewer()
         Return MCamReturn.NoErrors
     End Function
-    Private Sub RunMI()
+    Private Sub ShowOperationGrid()
         ' The dialog opens only when the toolpath list has operations. Otherwise a warning is
         ' shown and nothing else happens.
         If SearchManager.IsAnyOperations() Then
@@ -45,7 +45,7 @@ Public Class Main
             MessageBox.Show("No Operations in the Toolpath Manager.", "Vanilla Software Machining", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
-    Private Sub RunWAV()
+    Private Sub ShowOperationViewer()
         If SearchManager.IsAnyOperations() Then
             Using form As Form2 = New Form2()
                 form.ShowDialog()
