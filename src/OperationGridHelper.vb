@@ -19,20 +19,20 @@ Friend Module OperationGridHelper
     Public Function ToDataTable(ByVal ops() As Operation) As DataTable
         Dim lookup As New ResourceLookups.LookupTables
         Dim toolTypes = lookup.ParseResourceTable("ToolTypes")
-        Dim flags = lookup.CreateFlagTable()
+        Dim operationTypes = lookup.CreateOperationTypeTable()
         Dim options = lookup.CreateOptionTable()
-        Dim feedModes = lookup.CreateNumberedTable()
+        Dim feedModes = lookup.CreateFeedModeTable()
         Dim coolants = lookup.Coolant()
-        Dim compensations = lookup.CreateStatusTable()
-        Dim cutMethods = lookup.CreateLevelTable()
-        Dim speedControls = lookup.CreateCodeTable()
+        Dim compensations = lookup.CreateCompensationTable()
+        Dim cutMethods = lookup.CreateCutMethodTable()
+        Dim speedControls = lookup.CreateSpeedControlTable()
         Dim table As New DataTable
         For Each column In Columns
             table.Columns.Add(column.Header, column.Type)
         Next
         For i As Integer = 0 To ops.Length - 1
             Dim op = ops(i)
-            table.Rows.Add(i + 1, op.Name, Label(toolTypes, op.ToolType), op.ToolDiameter, Label(flags, op.OpType),
+            table.Rows.Add(i + 1, op.Name, Label(toolTypes, op.ToolType), op.ToolDiameter, Label(operationTypes, op.OpType),
                            Label(options, op.OpType), op.SpindleSpeed, op.FeedRate, Label(feedModes, op.FeedMode),
                            Label(coolants, op.Coolant), Label(compensations, op.CutterComp), HasNCFile(op),
                            Math.Abs(op.MinZ) <= Z0Tolerance, op.ToolPlane = TopPlane, Label(cutMethods, op.CutMethod),

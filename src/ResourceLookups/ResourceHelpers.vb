@@ -13,15 +13,15 @@ Friend Module ResourceHelpers
         Public Function ParseResourceTable(ByRef resourceName As String) As Hashtable
             Dim arrStr() As String = Split(My.Resources.ResourceManager.GetString(resourceName), vbLf)
             Dim strLine As String = ""
-            Dim NID As Integer
+            Dim iCommaPos As Integer
             Dim aHash As New Hashtable
             For Index As Integer = 0 To arrStr.Length - 1
                 strLine = arrStr(Index)
                 If InStr(strLine, ",") > 0 Then
-                    ' InStrRev is 1-based. For "12,Flat" NID is 3, so Substring(0, 2) gives "12"
+                    ' InStrRev is 1-based. For "12,Flat" iCommaPos is 3, so Substring(0, 2) gives "12"
                     ' and Substring(3) gives "Flat".
-                    NID = InStrRev(strLine, ",")
-                    aHash.Add(CInt(strLine.Substring(0, NID - 1)), strLine.Substring(NID))
+                    iCommaPos = InStrRev(strLine, ",")
+                    aHash.Add(CInt(strLine.Substring(0, iCommaPos - 1)), strLine.Substring(iCommaPos))
                 End If
             Next
             Return aHash
@@ -30,16 +30,16 @@ Friend Module ResourceHelpers
             ' Keys are single bits, so a combined value such as 24 has no entry.
             Return New Hashtable From {{8, "Flood"}, {16, "Mist"}, {32, "Through-the-tool"}, {64, "Air"}}
         End Function
-        Public Function CreateStatusTable() As Hashtable
+        Public Function CreateCompensationTable() As Hashtable
             ' -1 is its own key, separate from 0.
             Return New Hashtable From {{0, "No Compensation"}, {1, "Left"}, {2, "Right"}, {3, "Computer"}, {4, "Control"}, {-1, "Off"}}
         End Function
-        Public Function CreateLevelTable() As Hashtable
+        Public Function CreateCutMethodTable() As Hashtable
             Return New Hashtable From {{0, "End of Cycle"}, {1, "Stop at Bottom of Cycle"}, {2, "Stagger"}, {3, "Zigzag"}, {4, "Spiral In"}, {5, "Spiral Out"}, {6, "Revolve Out"}}
         End Function
-        Public Function CreateNumberedTable() As Hashtable
-            Dim FeedRate As New Hashtable
-            With FeedRate
+        Public Function CreateFeedModeTable() As Hashtable
+            Dim FeedModes As New Hashtable
+            With FeedModes
                 .Add(0, "Tolerance")
                 .Add(1, "High")
                 .Add(2, "Medium")
@@ -53,12 +53,12 @@ Friend Module ResourceHelpers
                     .Add(Index, "Material-")
                 Next
             End With
-            Return FeedRate
+            Return FeedModes
         End Function
-        Public Function CreateCodeTable() As Hashtable
+        Public Function CreateSpeedControlTable() As Hashtable
             Return New Hashtable From {{0, "None"}, {1, "Speed"}, {2, "Region"}, {3, "Percent"}, {4, "High Speed"}}
         End Function
-        Public Function CreateFlagTable() As Hashtable
+        Public Function CreateOperationTypeTable() As Hashtable
             Return New Hashtable From {{1, "Milling-Face"}, {18, "Milling-Mill_2D"}, {100, "Management"}, {102, "Wire_Edm-Wire_2D"}, {105, "Laser-2D_Trim"}, {106, "Router-Router_2D"}}
         End Function
         Public Function CreateOptionTable() As Hashtable
