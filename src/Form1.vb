@@ -69,7 +69,7 @@ Public Class Form1
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
-    Private Sub DataGridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+    Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
         Dim ops() As Operation = SearchManager.GetOperations(True)
         ' Column 17 holds the operation id. Val turns non-numeric text into 0, which the next

@@ -169,7 +169,7 @@ Public Class Form2
     End Sub
 
     '双击DataGridView中的某一行 进入编辑程序（坏处：对于一个有多个操作的组，同样的程序，需要编辑多次。）
-    Private Sub DataGridView1_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Dim iOPindex As Integer
         If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then
             Exit Sub
