@@ -33,7 +33,6 @@ Public Class Form2
         Dim a_TreeData(,) As String
         Dim i As Integer = 0, iGroupnum As Integer
         For i = 0 To a_Groups.Length - 1
-            Dim s1 = a_Groups(i).Name
             With (a_Groups(i))
                 If .IsMachineGroup() Then
                     a_TreeTuple(i, 0) = i + 1             '组序列号
@@ -71,10 +70,10 @@ Public Class Form2
         Dim iNodeCount As Integer = a_TreeData.GetLength(0)
         Dim dictGetNodeIndex As New Hashtable() '定义字典，初始化存放所有节点
         Dim a_Nodes(iNodeCount - 1) As TreeNode
-        Dim sTemp As String = String.Empty
-        Dim sTemp2 As String = String.Empty
+        Dim sGroupName As String = String.Empty
+        Dim sParentID As String = String.Empty
         For i = 0 To iNodeCount - 1
-            sTemp = a_TreeData(i, 2)           '以循环号为字典索引存放TreeNode
+            sGroupName = a_TreeData(i, 2)           '以循环号为字典索引存放TreeNode
             If a_TreeData(i, 3) Is Nothing Then
                 ' The node key is the sequence number and the text is the group name. Image 0 is
                 ' folder.png, and child nodes use image 1.
@@ -82,14 +81,14 @@ Public Class Form2
                 ' The dictionary is keyed by group ID, so groups that share a name stay apart.
                 dictGetNodeIndex.Add(a_TreeData(i, 1), i)  '以组编号为键值，方便查找组节点
             Else
-                sTemp2 = a_TreeData(i, 3)
+                sParentID = a_TreeData(i, 3)
                 ' A child is attached only if its parent ID was added earlier in the array. A
                 ' parent that comes later, or is missing, leads to the message instead.
-                If dictGetNodeIndex.ContainsKey(sTemp2) Then
-                    a_Nodes(i) = DirectCast(a_Nodes(dictGetNodeIndex.Item(sTemp2)), TreeNode).Nodes.Add(a_TreeData(i, 0), a_TreeData(i, 2), 1) '对于第二层需要先工里面找到添加到父组中，不是自己真实的TreeView1.Nodes.Add()
+                If dictGetNodeIndex.ContainsKey(sParentID) Then
+                    a_Nodes(i) = a_Nodes(dictGetNodeIndex.Item(sParentID)).Nodes.Add(a_TreeData(i, 0), a_TreeData(i, 2), 1) '对于第二层需要先工里面找到添加到父组中，不是自己真实的TreeView1.Nodes.Add()
                     dictGetNodeIndex.Add(a_TreeData(i, 1), i) '添加到字典里面，方便后面的查找                
                 Else
-                    MsgBox("程序检测到你已经删除了一个组：" & sTemp, MsgBoxStyle.Exclamation, "错误！")
+                    MsgBox("程序检测到你已经删除了一个组：" & sGroupName, MsgBoxStyle.Exclamation, "错误！")
                 End If
             End If
         Next
@@ -170,18 +169,18 @@ Public Class Form2
 
     '双击DataGridView中的某一行 进入编辑程序（坏处：对于一个有多个操作的组，同样的程序，需要编辑多次。）
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        Dim iOPindex As Integer
+        Dim iOpID As Integer
         If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then
             Exit Sub
         End If
         ' Column 17 must hold the operation ID, so the grid needs at least 18 columns. Val turns
         ' text that is not a number into 0, which skips editing.
-        iOPindex = CInt(Val(DataGridView1.CurrentRow.Cells(17).Value))
-        If iOPindex > 0 Then
+        iOpID = CInt(Val(DataGridView1.CurrentRow.Cells(17).Value))
+        If iOpID > 0 Then
             Me.Hide()
-            Dim operation As Mastercam.Database.Operation = SearchManager.GetOperation(iOPindex)
-            ' Regenerates when the dialog returns 1 or when the operation was marked dirty anyway.
-            If DialogManager.EditOperation(operation) = 1 OrElse SearchManager.GetOperation(iOPindex).Dirty Then
+            Dim operation As Mastercam.Database.Operation = SearchManager.GetOperation(iOpID)
+            ' Regenerates when the dialog returns OK or when the operation was marked dirty anyway.
+            If DialogManager.EditOperation(operation) = DialogReturnType.OK OrElse SearchManager.GetOperation(iOpID).Dirty Then
                 operation.Regenerate()                                                           ' 运行程序
                 Mastercam.Operations.OperationsManager.SelectAllOperations()                     '选择所有的程序，刷新了所有的程序，这个过程基本上是不可见的。
                 Me.DataGridView1.DataSource = Nothing
